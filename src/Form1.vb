@@ -41,6 +41,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
+        TextBox3.Text = ""
         Dim ft As New FileStream(TextBox2.Text, FileMode.Open)
         Dim fr As New StreamReader(ft, System.Text.Encoding.Default)
         Dim s() As String

@@ -20,4 +20,41 @@ Public Class Form1Tests
             File.Delete(saved)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub CheckImageTagListsOnlyTheChosenAddresses()
+        Dim page As String = String.Concat(Enumerable.Range(0, 3).Select(
+            Function(i) "<p><img src=""http://127.0.0.1/" & i & ".gif"" alt=x></p>" & vbCrLf))
+        Using server As New PageServer(New Dictionary(Of String, Byte()) From {{"/page.htm", Text.Encoding.ASCII.GetBytes(page)}})
+            Dim f = Shown()
+            Dim saved As String = Path.GetTempFileName()
+            f.Controls("TextBox1").Text = server.Root & "page.htm"
+            f.Controls("TextBox2").Text = saved
+            CType(f.Controls("Button1"), Button).PerformClick()
+            CType(f.Controls("Button2"), Button).PerformClick()
+            Assert.Equal("http://127.0.0.1/1.gif" & vbCrLf & "http://127.0.0.1/2.gif" & vbCrLf, f.Controls("TextBox3").Text)
+            f.Close()
+            File.Delete(saved)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckImageTagReadsTheFirstHttpTagOfALineFollowedByASpaceAndNumbersThemFromZero()
+        Dim saved As String = Path.GetTempFileName()
+        File.WriteAllLines(saved, {
+            "<img src=""http://h/0.gif"" alt=""zero"">",
+            "<img src=""http://h/1.gif"" width=1><img src=""http://h/second.gif"" alt=x>",
+            "<img src=""rel/r.gif"" alt=x>",
+            "<img src=""http://h/nospace.gif"">",
+            "<img src=""http://h/2.gif"" alt=x>",
+            "<img src=""http://h/3.gif"" alt=x>"})
+        Dim f = Shown()
+        f.Controls("TextBox2").Text = saved
+        f.Controls("TextBox4").Text = "1"
+        f.Controls("TextBox5").Text = "2"
+        CType(f.Controls("Button2"), Button).PerformClick()
+        Assert.Equal("http://h/1.gif" & vbCrLf & "http://h/2.gif" & vbCrLf, f.Controls("TextBox3").Text)
+        f.Close()
+        File.Delete(saved)
+    End Sub
 End Class
