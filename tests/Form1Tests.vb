@@ -57,4 +57,23 @@ Public Class Form1Tests
         f.Close()
         File.Delete(saved)
     End Sub
+
+    <Fact>
+    Public Sub LoadToComputerSavesEachLongLineByItsPositionWithAFileNameExtension()
+        Dim pages As New Dictionary(Of String, Byte()) From {
+            {"/a.gif", {1, 2, 3}}, {"/b.png", {4, 5}}, {"/show.php/cat", {6}}}
+        Dim names() As String = {"c:\i0000.gif", "c:\i0001.gif", "c:\i0002.png", "c:\i0003.phpcat"}
+        Array.ForEach(names, AddressOf File.Delete)
+        Using server As New PageServer(pages)
+            Dim f = Shown()
+            f.Controls("TextBox3").Text = String.Join(vbCrLf, {server.Root & "a.gif", "x.gif", server.Root & "b.png", server.Root & "show.php/cat"})
+            CType(f.Controls("Button3"), Button).PerformClick()
+            Assert.Equal(pages("/a.gif"), File.ReadAllBytes(names(0)))
+            Assert.False(File.Exists(names(1)))
+            Assert.Equal(pages("/b.png"), File.ReadAllBytes(names(2)))
+            Assert.Equal(pages("/show.php/cat"), File.ReadAllBytes(names(3)))
+            f.Close()
+        End Using
+        Array.ForEach(names, AddressOf File.Delete)
+    End Sub
 End Class
