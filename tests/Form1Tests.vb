@@ -5,37 +5,38 @@ Public Class Form1Tests
         Return f
     End Function
 
-    <Fact>
-    Public Sub LoadWebpageSavesThePageAndShowsItsSize()
-        Dim page() As Byte = Text.Encoding.ASCII.GetBytes(New String("x"c, 2500))
+    ' Shows Form1 and clicks "load webpage" on the page, served on 127.0.0.1, into the file saved.
+    Private Shared Function LoadedWebpage(page() As Byte, saved As String) As WindowsApplication1.Form1
         Using server As New PageServer(New Dictionary(Of String, Byte()) From {{"/page.htm", page}})
             Dim f = Shown()
-            Dim saved As String = Path.GetTempFileName()
             f.Controls("TextBox1").Text = server.Root & "page.htm"
             f.Controls("TextBox2").Text = saved
             CType(f.Controls("Button1"), Button).PerformClick()
-            Assert.Equal(page, File.ReadAllBytes(saved))
-            Assert.Equal("file size : 2500", f.Controls("TextBox3").Text)
-            f.Close()
-            File.Delete(saved)
+            Return f
         End Using
+    End Function
+
+    <Fact>
+    Public Sub LoadWebpageSavesThePageAndShowsItsSize()
+        Dim page() As Byte = Text.Encoding.ASCII.GetBytes(New String("x"c, 2500))
+        Dim saved As String = Path.GetTempFileName()
+        Dim f = LoadedWebpage(page, saved)
+        Assert.Equal(page, File.ReadAllBytes(saved))
+        Assert.Equal("file size : 2500", f.Controls("TextBox3").Text)
+        f.Close()
+        File.Delete(saved)
     End Sub
 
     <Fact>
     Public Sub CheckImageTagListsOnlyTheChosenAddresses()
         Dim page As String = String.Concat(Enumerable.Range(0, 3).Select(
             Function(i) "<p><img src=""http://127.0.0.1/" & i & ".gif"" alt=x></p>" & vbCrLf))
-        Using server As New PageServer(New Dictionary(Of String, Byte()) From {{"/page.htm", Text.Encoding.ASCII.GetBytes(page)}})
-            Dim f = Shown()
-            Dim saved As String = Path.GetTempFileName()
-            f.Controls("TextBox1").Text = server.Root & "page.htm"
-            f.Controls("TextBox2").Text = saved
-            CType(f.Controls("Button1"), Button).PerformClick()
-            CType(f.Controls("Button2"), Button).PerformClick()
-            Assert.Equal("http://127.0.0.1/1.gif" & vbCrLf & "http://127.0.0.1/2.gif" & vbCrLf, f.Controls("TextBox3").Text)
-            f.Close()
-            File.Delete(saved)
-        End Using
+        Dim saved As String = Path.GetTempFileName()
+        Dim f = LoadedWebpage(Text.Encoding.ASCII.GetBytes(page), saved)
+        CType(f.Controls("Button2"), Button).PerformClick()
+        Assert.Equal("http://127.0.0.1/1.gif" & vbCrLf & "http://127.0.0.1/2.gif" & vbCrLf, f.Controls("TextBox3").Text)
+        f.Close()
+        File.Delete(saved)
     End Sub
 
     <Fact>
