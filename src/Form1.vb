@@ -77,7 +77,7 @@ Public Class Form1
         Dim imagelist() As String = Split(TextBox3.Text, ControlChars.NewLine)
         Dim s As String = ""
         For i As Integer = 0 To imagelist.Length - 1
-            If Len(imagelist(i)) > 10 Then
+            If Len(imagelist(i)) > 10 And Mid(imagelist(i), 1, 4) = "http" Then
                 Dim sa() As String = Split(imagelist(i), ".")
                 ' Characters not allowed in file names are dropped from the text after the last
                 ' dot.
@@ -85,8 +85,8 @@ Public Class Form1
                 ' Names follow line position in TextBox3, so a fourth line ending ".gif" is saved
                 ' as c:\i0003.gif.
                 s = "c:\i" & Format(i, "0000") & "." & ext
-                Dim wr As New FileStream(s, FileMode.Create, FileAccess.Write)
                 Dim reqq As WebRequest = WebRequest.Create(imagelist(i))
+                Dim wr As New FileStream(s, FileMode.Create, FileAccess.Write)
                 Dim resp As WebResponse = reqq.GetResponse
                 Dim str As Stream = resp.GetResponseStream()
                 Dim size As Integer = 0
@@ -100,6 +100,6 @@ Public Class Form1
                 wr.Close()
             End If
         Next
-        Shell("explorer """ & s & """")
+        Shell("explorer /select,""" & s & """")
     End Sub
 End Class

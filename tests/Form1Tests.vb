@@ -60,14 +60,14 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub LoadToComputerSavesEachLongLineByItsPositionWithAFileNameExtension()
+    Public Sub LoadToComputerSavesEachLongHttpLineByItsPositionWithAFileNameExtension()
         Dim pages As New Dictionary(Of String, Byte()) From {
             {"/a.gif", {1, 2, 3}}, {"/b.png", {4, 5}}, {"/show.php/cat", {6}}}
         Dim names() As String = {"c:\i0000.gif", "c:\i0001.gif", "c:\i0002.png", "c:\i0003.phpcat"}
         Array.ForEach(names, AddressOf File.Delete)
         Using server As New PageServer(pages)
             Dim f = Shown()
-            f.Controls("TextBox3").Text = String.Join(vbCrLf, {server.Root & "a.gif", "x.gif", server.Root & "b.png", server.Root & "show.php/cat"})
+            f.Controls("TextBox3").Text = String.Join(vbCrLf, {server.Root & "a.gif", "x.gif", server.Root & "b.png", server.Root & "show.php/cat", "file size : 2500"})
             CType(f.Controls("Button3"), Button).PerformClick()
             Assert.Equal(pages("/a.gif"), File.ReadAllBytes(names(0)))
             Assert.False(File.Exists(names(1)))
