@@ -26,7 +26,7 @@ Public Class Form1
             fwrite.Write(buff, 0, n)
 
         End While
-        TextBox3.Text() = "file size : " & totalload
+        TextBox3.Text = "file size : " & totalload
         resp.Close()
         fwrite.Close()
 
