@@ -85,9 +85,9 @@ Public Class Form1
                 ' Names follow line position in TextBox3, so a fourth line ending ".gif" is saved
                 ' as c:\i0003.gif.
                 s = "c:\i" & Format(i, "0000") & "." & ext
-                Dim reqq As WebRequest = WebRequest.Create(imagelist(i))
+                Dim imagereq As WebRequest = WebRequest.Create(imagelist(i))
                 Dim wr As New FileStream(s, FileMode.Create, FileAccess.Write)
-                Dim resp As WebResponse = reqq.GetResponse
+                Dim resp As WebResponse = imagereq.GetResponse
                 Dim str As Stream = resp.GetResponseStream()
                 Dim size As Integer = 0
                 ReDim buff(8000)
